@@ -38,9 +38,7 @@ Public Class Form2
                 '##################################################################################################################################
                 My.Application.DoEvents()
 
-                ' The box shows the negated result: it is ticked only when Sprawdz_Licencje_Bazy
-                ' returns False for the hidden Baz_NazwaBazy value.
-                r1.Cells("DGV_Check_Lic").Value = Not JK_Bibliotekax_4.Module_JK_Licencja.Sprawdz_Licencje_Bazy(CStr(r1.Cells("DGV_Baz_NazwaBazy").Value), True)
+                r1.Cells("DGV_Check_Lic").Value = JK_Bibliotekax_4.Module_JK_Licencja.Sprawdz_Licencje_Bazy(CStr(r1.Cells("DGV_Baz_NazwaBazy").Value), True)
 
                 '##################################################################################################################################
                 My.Application.DoEvents()

@@ -49,4 +49,19 @@ Public Class Form2Tests
         Assert.True(Forma.IsDisposed)
     End Sub
 
+    <Theory>
+    <InlineData(999, True)>
+    <InlineData(2, False)>
+    <InlineData(1, Nothing)>
+    Public Sub Licencja_aktywna_wedlug_wersji_licencji(Wersja As Integer, Zaznaczenie As Object)
+        JK_Bibliotekax_4.Module_JK_Licencja._Licencja_WersjaNr = Wersja
+        Try
+            Using Forma As New Form2
+                Assert.All(Siatka(Forma).Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(Zaznaczenie, r.Cells("DGV_Check_Lic").Value))
+            End Using
+        Finally
+            JK_Bibliotekax_4.Module_JK_Licencja._Licencja_WersjaNr = 0
+        End Try
+    End Sub
+
 End Class
