@@ -4,9 +4,8 @@ Public Class Form2Tests
 
     Public Sub New()
         Wykonaj("DELETE FROM CDN.Bazy")
-        Wykonaj("INSERT INTO CDN.Bazy VALUES (@n, @b, 0)", "Zeta", "CDN_Zeta")
-        Wykonaj("INSERT INTO CDN.Bazy VALUES (@n, @b, 1)", "Nieaktywna", "CDN_Nieaktywna")
-        Wykonaj("INSERT INTO CDN.Bazy VALUES (@n, @b, 0)", "Alfa", "CDN_Alfa")
+        Wykonaj("INSERT INTO CDN.Bazy VALUES (@p0, @p1, 0), (@p2, @p3, 1), (@p4, @p5, 0)",
+                "Zeta", "CDN_Zeta", "Nieaktywna", "CDN_Nieaktywna", "Alfa", "CDN_Alfa")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -17,10 +16,9 @@ Public Class Form2Tests
         Using Polaczenie As New MySqlConnection(ConfigurationManager.ConnectionStrings("JK_Konfiguracja").ConnectionString)
             Polaczenie.Open()
             Using Polecenie As New MySqlCommand(Sql, Polaczenie)
-                If Wartosci.Length > 0 Then
-                    Polecenie.Parameters.AddWithValue("@n", Wartosci(0))
-                    Polecenie.Parameters.AddWithValue("@b", Wartosci(1))
-                End If
+                For i = 0 To Wartosci.Length - 1
+                    Polecenie.Parameters.AddWithValue("@p" & i, Wartosci(i))
+                Next
                 Polecenie.ExecuteNonQuery()
             End Using
         End Using
